@@ -1,0 +1,58 @@
+Imports System.Data.SqlClient
+
+Partial Class admin_sitelocations_add
+    Inherits System.Web.UI.Page
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        If Page.IsPostBack = False Then
+
+            Passwordstate.Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
+
+            litHead.Text = Environment.NewLine & Passwordstate.Common.ReturnCSSStyling
+
+            If Passwordstate.SecurityAdmin.QueryIfSecurityAdminRole("RS Site Locations") = False Then
+                ' Passing True ends the response here, so no key is generated for a user without
+                ' the role.
+                Response.Redirect("/error/nonsecurityadmin.aspx", True)
+            End If
+
+            ' The key is generated only on the first load, so it survives postbacks in
+            ' InTransitKey and is the one SaveButton stores. Only GenerateNewKeyButton replaces
+            ' it.
+            Dim key As Byte() = Passwordstate.Crypto.GenerateKey(31)
+            Dim keyAsString As String = Passwordstate.Crypto.ToHexString(key)
+
+            InTransitKey.Text = keyAsString
+
+            SiteLocation.Focus()
+
+        End If
+
+    End Sub
+
+
+    Protected Sub CancelButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
+        Response.Redirect("default.aspx")
+    End Sub
+
+
+    Protected Sub SaveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
+
+        Passwordstate.SiteLocation.AddSiteLocation(SiteLocation.Text, InTransitKey.Text, AllowedIPRanges.Text, MaintenanceStart.SelectedValue, MaintenanceFinish.SelectedValue, PollFrequency.SelectedValue, GatewayURL.Text, PurgeSessionRecordings.Text)
+
+        ' Reached only if AddSiteLocation returns without throwing.
+        Response.Redirect("default.aspx")
+
+    End Sub
+
+    Protected Sub GenerateNewKeyButton_Click(sender As Object, e As EventArgs) Handles GenerateNewKeyButton.Click
+
+        Dim key As Byte() = Passwordstate.Crypto.GenerateKey(31)
+        Dim keyAsString As String = Passwordstate.Crypto.ToHexString(key)
+
+        InTransitKey.Text = keyAsString
+
+    End Sub
+
+End Class
