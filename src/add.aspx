@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" ValidateRequest="true" ViewStateEncryptionMode="Always" CodeFile="add.aspx.vb" Inherits="admin_sitelocations_add" %>
+<%@ Page Language="VB" AutoEventWireup="false" ValidateRequest="true" ViewStateEncryptionMode="Always" CodeBehind="add.aspx.vb" Inherits="admin_sitelocations_add" %>
 
 <!DOCTYPE html>
 
