@@ -27,6 +27,7 @@ start() {
         /socket=tcp:127.0.0.1:$((port + 1)) > "$run/fastcgi.log" 2>&1 < /dev/null &
     echo $! > "$run/fastcgi.pid"
     nginx -p "$run" -c "$run/nginx.conf" -e "$run/error.log"
+    until (exec 3<> "/dev/tcp/127.0.0.1/$((port + 1))") 2> /dev/null; do sleep 1; done
     echo "Site at http://127.0.0.1:$port/add.aspx"
 }
 
