@@ -106,9 +106,10 @@ Namespace Telerik.Web.UI
         End Sub
 
         Protected Overrides Sub RenderContents(writer As HtmlTextWriter)
+            Dim selected As String = SelectedValue
             For Each item As RadComboBoxItem In Items
                 writer.Write("<option value=""{0}""{1}>{2}</option>", HttpUtility.HtmlAttributeEncode(item.Value),
-                             If(item.Value = SelectedValue, " selected=""selected""", ""), HttpUtility.HtmlEncode(item.Text))
+                             If(item.Value = selected, " selected=""selected""", ""), HttpUtility.HtmlEncode(item.Text))
             Next
         End Sub
 
