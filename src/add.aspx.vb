@@ -39,6 +39,9 @@ Partial Class admin_sitelocations_add
 
     Protected Sub SaveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
 
+        ' The validators' verdict, for a post whose browser skipped them.
+        If Page.IsValid = False Then Exit Sub
+
         Passwordstate.SiteLocation.AddSiteLocation(SiteLocation.Text, InTransitKey.Text, AllowedIPRanges.Text, MaintenanceStart.SelectedValue, MaintenanceFinish.SelectedValue, PollFrequency.SelectedValue, GatewayURL.Text, PurgeSessionRecordings.Text)
 
         ' Reached only if AddSiteLocation returns without throwing.
