@@ -21,9 +21,8 @@ Partial Class admin_sitelocations_add
             ' InTransitKey and is the one SaveButton stores. Only GenerateNewKeyButton replaces
             ' it.
             Dim key As Byte() = Passwordstate.Crypto.GenerateKey(31)
-            Dim keyAsString As String = Passwordstate.Crypto.ToHexString(key)
 
-            InTransitKey.Text = keyAsString
+            InTransitKey.Text = Passwordstate.Crypto.ToHexString(key)
 
             SiteLocation.Focus()
 
@@ -52,9 +51,8 @@ Partial Class admin_sitelocations_add
     Protected Sub GenerateNewKeyButton_Click(sender As Object, e As EventArgs) Handles GenerateNewKeyButton.Click
 
         Dim key As Byte() = Passwordstate.Crypto.GenerateKey(31)
-        Dim keyAsString As String = Passwordstate.Crypto.ToHexString(key)
 
-        InTransitKey.Text = keyAsString
+        InTransitKey.Text = Passwordstate.Crypto.ToHexString(key)
 
     End Sub
 
